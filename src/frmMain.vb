@@ -7,6 +7,9 @@ Imports System.IO
 ''' </summary>
 Public Class frmMain
 
+    ' Queues a message for a window, to be handled later on that window's thread.
+    Private Declare Function PostMessage Lib "user32" Alias "PostMessageA" (ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As Boolean
+
     ''' <summary>
     ''' Puts placeholder values in the fields, which stay disabled until a character file loads, and
     ''' fills the slot list.
