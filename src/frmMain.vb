@@ -307,8 +307,8 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Reads user.dat again, rewrites only the matched key lines from the text boxes, joins the
-    ''' lines back and overwrites the file, then triggers a reload.
+    ''' Reads the chosen slot's file again, rewrites only the matched key lines from the text boxes,
+    ''' joins the lines back and overwrites the file, then triggers a reload.
     ''' </summary>
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         ' Kiểm tra dữ liệu
@@ -324,6 +324,8 @@ Public Class frmMain
         Dim UserDat As String
         Dim tUserDat() As String
         Dim i As Integer
+        ' The same slot suffix as in LoadButton_Click.
+        If ComboBox1.SelectedIndex Then File &= "#" & ComboBox1.SelectedIndex + 1
 
         ' Đọc file lưu quá khứ
         If Not TextBox1.Text.Chars(Len(TextBox1.Text) - 2) = "#" Then
@@ -364,9 +366,9 @@ Public Class frmMain
                         If Mid(tUserDat(x), 2, 10) = "GiftPoint " Then vtmp = tUserDat(x)
                     Next
                     ' When ability points are above 0 and no GiftPoint line exists, Lf &
-                    ' "GiftPoint n" is put in front of the MaxLevel line, inside the same array
-                    ' element.
-                    If vtmp = Nothing Then tUserDat(i) &= vbLf & "GiftPoint " & Val(TextBox7.Text)
+                    ' "GiftPoint n" & Cr is put in front of the MaxLevel line, inside the same array
+                    ' element, so that it ends in Cr Lf as the other lines do.
+                    If vtmp = Nothing Then tUserDat(i) &= vbLf & "GiftPoint " & Val(TextBox7.Text) & vbCr
                 End If
                 tUserDat(i) &= Mid(data, 1, 10) & Val(TextBox4.Text)
 
@@ -394,6 +396,9 @@ Public Class frmMain
 
             ElseIf Mid(data, 2, 5) = "Cash " Then ' Cash
                 tUserDat(i) = Mid(data, 1, 6) & Val(TextBox6.Text)
+
+            ElseIf Mid(data, 2, 9) = "IdNumber " Then ' ID
+                tUserDat(i) = Mid(data, 1, 10) & Val(TextBox3.Text)
 
             ElseIf Mid(data, 2, 5) = "Name " Then ' Name
                 ' The name is written back inside double quotes, the reverse of the quote
@@ -432,8 +437,8 @@ Public Class frmMain
 
 #Region "Script only"
     ''' <summary>
-    ''' Writes the raw text from RichTextBox1 to user.dat, ignoring the field boxes; the header line
-    ''' must still come first.
+    ''' Writes the raw text from RichTextBox1 to the chosen slot's file, ignoring the field boxes;
+    ''' the header line must still come first.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ' Kiểm tra dữ liệu
@@ -443,11 +448,13 @@ Public Class frmMain
         Dim File As String = "./data/" & TextBox1.Text.Chars(0) & "/" & TextBox1.Text.Chars(1) & "/" & TextBox1.Text.Chars(2) & "/" & TextBox1.Text & "/user.dat"
         Dim data As String
         Dim wFile As StreamWriter
+        If ComboBox1.SelectedIndex Then File &= "#" & ComboBox1.SelectedIndex + 1
 
         ' Xuất dữ liệu cũ
         If Not System.IO.File.Exists(File) Then MsgBox("Tài khoản này không tồn tại! ") : Exit Sub
-        data = RichTextBox1.Text
-        ' The RichTextBox text breaks lines with Lf only, so it is split on Lf here.
+        ' Windows' RichTextBox gives its text with Lf breaks only, Mono's with the Cr Lf it was set
+        ' with; the Cr is dropped so that both are split on Lf here.
+        data = Replace(RichTextBox1.Text, vbCr, "")
         Dim tUserDat() = data.Split(ControlChars.Lf)
 
         ' Kiểm tra thông tin
