@@ -5,8 +5,6 @@
  * Mono's embedding API, which the running mono exports.
  */
 #include <stdint.h>
-#include <mono/metadata/appdomain.h>
-#include <mono/metadata/assembly.h>
 #include <mono/metadata/class.h>
 #include <mono/metadata/image.h>
 #include <mono/metadata/object.h>
