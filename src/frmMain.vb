@@ -86,13 +86,16 @@ Public Class frmMain
 
         ' Kiểm tra thông tin file
         TextBox2.Enabled = False
-        ' The fields are disabled before the header check, so a rejected file leaves them all
-        ' non-editable.
+        ' The fields, the raw text and both save buttons are disabled before the header check, so
+        ' a rejected file leaves nothing to edit or save over it.
         TextBox3.Enabled = False
         TextBox4.Enabled = False
         TextBox5.Enabled = False
         TextBox6.Enabled = False
         TextBox7.Enabled = False
+        SaveButton.Enabled = False
+        Button4.Enabled = False
+        RichTextBox1.Enabled = False
         ' The first piece has no leading Lf, so it is compared whole; a file whose first line
         ' differs is rejected with no fields filled.
         If Not tUserDat(0) = "#/inh/user/user.c" Then MsgBox("Nội dung tập tin không hợp lệ, vui lòng kiểm tra lại hoặc liên hệ với tác giả để biết chi tiết") : Exit Sub

@@ -98,8 +98,11 @@ Public Class FrmMainTests
         WriteSlot("user.dat#3", "#/inh/user/other.c", "Level 9")
         Load(1)
         Assert.Equal(1, Load(3))
-        Assert.False(Box("TextBox2").Enabled Or Box("TextBox3").Enabled Or Box("TextBox7").Enabled)
+        Assert.False(Box("TextBox2").Enabled Or Box("TextBox3").Enabled Or Box("TextBox7").Enabled Or Box("SaveButton").Enabled Or Box("RichTextBox1").Enabled)
         Assert.Equal("45", Box("TextBox4").Text)
+        ' A raw save may then not write the earlier character over the rejected file.
+        Click("Button4")
+        Assert.Equal("#/inh/user/other.c" & vbCrLf & "Level 9" & vbCrLf, File.ReadAllText(AccountFile("user.dat#3")))
     End Sub
 
     <Fact>
