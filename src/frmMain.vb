@@ -42,7 +42,6 @@ Public Class frmMain
         ' Xét biến
         Dim Buff As String
         Dim UserDat As String
-        Dim ListDat As String
         Dim nMaxLevel As Integer = Nothing
         Dim nLevel As Integer = 0
         Dim nExperience As Integer = 0
@@ -81,7 +80,6 @@ Public Class frmMain
 
         ' Tách dữ liệu
         Dim tUserDat() As String = UserDat.Split(ControlChars.Cr)
-        Dim Buff2 As String = ""
         Dim i As Integer
 
         ' Kiểm tra thông tin file
@@ -318,7 +316,6 @@ Public Class frmMain
         If Len(TextBox1.Text) < 3 Or Len(TextBox1.Text) > 20 Then MsgBox("Tên tài khoản của bạn phải từ 3 ~ 20 ký tự. ") : Exit Sub
 
         Dim data As String
-        Dim ldata As String
         Dim File As String = "./data/" & TextBox1.Text.Chars(0) & "/" & TextBox1.Text.Chars(1) & "/" & TextBox1.Text.Chars(2) & "/" & TextBox1.Text & "/user.dat"
         Dim FileList As String
         Dim rFile As StreamReader
@@ -344,7 +341,6 @@ Public Class frmMain
 
         ' Thay đổi & Xuất dữ liệu
         UserDat = rFile.ReadToEnd
-        ldata = rFile.ReadToEnd()
         rFile.Close()
         rFL.Close()
         rFile.Dispose()
