@@ -351,7 +351,7 @@ Public Class frmMain
         ' Kiểm tra thông tin file
         If Not tUserDat(0) = "#/inh/user/user.c" Then MsgBox("Nội dung cũ của tập tin không hợp lệ, vui lòng kiểm tra lại hoặc liên hệ với tác giả để biết chi tiết") : Exit Sub
 
-        Dim tmp2 As String = ""
+        Dim NewUserDat As String = ""
         For i = 0 To tUserDat.Count - 1
             data = tUserDat(i)
             
@@ -360,14 +360,14 @@ Public Class frmMain
             If Mid(data, 2, 9) = "MaxLevel " Then
                 tUserDat(i) = ""
                 If Val(TextBox7.Text) > 0 Then
-                    Dim vtmp As String = Nothing
+                    Dim ExistingLine As String = Nothing
                     For x = 0 To tUserDat.Count - 1
-                        If Mid(tUserDat(x), 2, 10) = "GiftPoint " Then vtmp = tUserDat(x)
+                        If Mid(tUserDat(x), 2, 10) = "GiftPoint " Then ExistingLine = tUserDat(x)
                     Next
                     ' When ability points are above 0 and no GiftPoint line exists, Lf &
                     ' "GiftPoint n" & Cr is put in front of the MaxLevel line, inside the same array
                     ' element, so that it ends in Cr Lf as the other lines do.
-                    If vtmp = Nothing Then tUserDat(i) &= vbLf & "GiftPoint " & Val(TextBox7.Text) & vbCr
+                    If ExistingLine = Nothing Then tUserDat(i) &= vbLf & "GiftPoint " & Val(TextBox7.Text) & vbCr
                 End If
                 tUserDat(i) &= Mid(data, 1, 10) & Val(TextBox4.Text)
 
@@ -376,13 +376,13 @@ Public Class frmMain
                 ' replaced.
                 tUserDat(i) = Mid(data, 1, 7) & Val(TextBox4.Text)
                 If Val(TextBox6.Text) > 0 Then
-                    Dim vtmp As String = Nothing
+                    Dim ExistingLine As String = Nothing
                     For x = 0 To tUserDat.Count - 1
-                        If Mid(tUserDat(x), 2, 5) = "Cash " Then vtmp = tUserDat(x)
+                        If Mid(tUserDat(x), 2, 5) = "Cash " Then ExistingLine = tUserDat(x)
                     Next
                     ' A missing Cash line is added after the Level line, in the same element, when
                     ' the currency value is above 0.
-                    If vtmp = Nothing Then tUserDat(i) &= vbCrLf & "Cash " & Val(TextBox6.Text)
+                    If ExistingLine = Nothing Then tUserDat(i) &= vbCrLf & "Cash " & Val(TextBox6.Text)
                 End If
 
             ElseIf Mid(data, 2, 11) = "Experience " Then ' Experience
@@ -408,20 +408,20 @@ Public Class frmMain
         Next
 
         ' Gộp lại dữ liệu
-        tmp2 = tUserDat(0)
+        NewUserDat = tUserDat(0)
         ' Joining with Cr restores the original CrLf breaks, because each piece still begins with
         ' its Lf.
         For i = 1 To tUserDat.Count - 1
-            tmp2 &= vbCr & tUserDat(i)
+            NewUserDat &= vbCr & tUserDat(i)
         Next
 
         ' Ghi lại dữ liệu
         wFile = New StreamWriter(File)
-        wFile.Write(tmp2)
+        wFile.Write(NewUserDat)
         wFile.Close()
         wFile.Dispose()
         MsgBox("Đã lưu dữ liệu nhân vật thành công!")
-        RichTextBox1.Text = tmp2
+        RichTextBox1.Text = NewUserDat
         ' PostMessage only queues the message, so it is handled after this handler returns and the
         ' writer is closed, and LoadButton then reloads the file.
         PostMessage(LoadButton.Handle, &HF5, Nothing, IntPtr.Zero)
@@ -458,22 +458,22 @@ Public Class frmMain
 
         ' Kiểm tra thông tin
         If Not tUserDat(0) = "#/inh/user/user.c" Then MsgBox("Nội dung chỉnh sửa không hợp lệ, vui lòng kiểm tra lại hoặc liên hệ với tác giả để biết chi tiết") : Exit Sub
-        Dim tmp2 As String = ""
+        Dim NewUserDat As String = ""
 
         ' Gộp lại dữ liệu
-        tmp2 = tUserDat(0)
+        NewUserDat = tUserDat(0)
         ' Rejoining with vbCrLf writes every line break as Cr Lf, the form the field parser above
         ' expects.
         For i = 1 To tUserDat.Count - 1
-            tmp2 &= vbCrLf & tUserDat(i)
+            NewUserDat &= vbCrLf & tUserDat(i)
         Next
 
         ' Ghi lại dữ liệu
         wFile = New StreamWriter(File)
-        wFile.Write(tmp2)
+        wFile.Write(NewUserDat)
         wFile.Close()
         wFile.Dispose()
-        RichTextBox1.Text = tmp2
+        RichTextBox1.Text = NewUserDat
         ' Queues a reload so the fields show the values from the raw text just saved.
         PostMessage(LoadButton.Handle, &HF5, Nothing, IntPtr.Zero)
     End Sub
